@@ -545,5 +545,27 @@ Partial Public Class frmMain
         Return intRet
     End Function
 
+    ''' <summary>
+    ''' 患者番号で患者情報を表示し、strNowPatientID にORCAの患者IDを入れる。1:患者未登録
+    ''' </summary>
+    Private Function Print_Patiend_Data(ByVal strCode As String) As Integer
+        Execute_QueryNpgSQL("SELECT tbl_ptnum.ptid, ptnum, name, kananame, birthday, sex, home_adrs, home_tel1 FROM tbl_ptnum INNER JOIN tbl_ptinf ON tbl_ptnum.ptid = tbl_ptinf.ptid WHERE ptnum = @p0", 1, strCode)
+        If NpgsqlDataRdr Is Nothing OrElse Not NpgsqlDataRdr.Read() Then
+            Return 1
+        End If
+
+        strNowPatientID = NpgsqlDataRdr("ptid").ToString.Trim
+        lbCode.Text = NpgsqlDataRdr("ptnum").ToString.Trim
+        lbName.Text = NpgsqlDataRdr("name").ToString.Trim
+        lbKana.Text = NpgsqlDataRdr("kananame").ToString.Trim
+        lbBirth.Text = Convert_ORCADate_Wareki2(NpgsqlDataRdr("birthday").ToString.Trim)
+        lbSex.Text = If(NpgsqlDataRdr("sex").ToString.Trim = "1", "男", "女")
+        lbAddress.Text = NpgsqlDataRdr("home_adrs").ToString.Trim
+        lbTel.Text = NpgsqlDataRdr("home_tel1").ToString.Trim
+        NpgsqlDataRdr.Close()
+
+        Return 0
+    End Function
+
 #End Region
 End Class

@@ -33,7 +33,7 @@ Public Class frmSearch
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
             ' The path is opened through the shell, so the program registered for the file's type
             ' shows the report.
-            Process.Start(strFileName)
+            Open_Shell(strFileName)
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
         End If
 
@@ -546,7 +546,7 @@ Public Class frmSearch
                 .Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
                 .Columns.Add("column5", "住所")
                 .Columns(4).HeaderText = "住所"
-                .Columns(4).Width = 0
+                .Columns(4).Width = .Columns(4).MinimumWidth
                 .Columns(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
                 .Columns.Add("column6", "電話番号")
                 .Columns(5).HeaderText = "電話番号"
