@@ -50,7 +50,7 @@ Partial Class frmDB
         Me.GroupBox2.Margin = New System.Windows.Forms.Padding(4)
         Me.GroupBox2.Name = "GroupBox2"
         Me.GroupBox2.Padding = New System.Windows.Forms.Padding(4)
-        Me.GroupBox2.Size = New System.Drawing.Size(517, 60)
+        Me.GroupBox2.Size = New System.Drawing.Size(517, 80)
         Me.GroupBox2.TabIndex = 0
         Me.GroupBox2.TabStop = False
         Me.GroupBox2.Text = "保存先"
@@ -68,7 +68,7 @@ Partial Class frmDB
         'optServer
         '
         Me.optServer.AutoSize = True
-        Me.optServer.Location = New System.Drawing.Point(259, 25)
+        Me.optServer.Location = New System.Drawing.Point(19, 50)
         Me.optServer.Name = "optServer"
         Me.optServer.TabIndex = 2
         Me.optServer.TabStop = True
@@ -87,7 +87,7 @@ Partial Class frmDB
         Me.GroupBox1.Controls.Add(Me.txtUser)
         Me.GroupBox1.Controls.Add(Me.Label5)
         Me.GroupBox1.Controls.Add(Me.txtPassword)
-        Me.GroupBox1.Location = New System.Drawing.Point(13, 83)
+        Me.GroupBox1.Location = New System.Drawing.Point(13, 103)
         Me.GroupBox1.Margin = New System.Windows.Forms.Padding(4)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Padding = New System.Windows.Forms.Padding(4)
@@ -194,7 +194,7 @@ Partial Class frmDB
         '
         'cmdSave
         '
-        Me.cmdSave.Location = New System.Drawing.Point(294, 275)
+        Me.cmdSave.Location = New System.Drawing.Point(294, 295)
         Me.cmdSave.Name = "cmdSave"
         Me.cmdSave.Size = New System.Drawing.Size(115, 37)
         Me.cmdSave.TabIndex = 14
@@ -203,7 +203,7 @@ Partial Class frmDB
         '
         'cmdCancel
         '
-        Me.cmdCancel.Location = New System.Drawing.Point(415, 275)
+        Me.cmdCancel.Location = New System.Drawing.Point(415, 295)
         Me.cmdCancel.Name = "cmdCancel"
         Me.cmdCancel.Size = New System.Drawing.Size(115, 37)
         Me.cmdCancel.TabIndex = 15
@@ -214,7 +214,7 @@ Partial Class frmDB
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(543, 325)
+        Me.ClientSize = New System.Drawing.Size(543, 345)
         Me.Controls.Add(Me.cmdCancel)
         Me.Controls.Add(Me.cmdSave)
         Me.Controls.Add(Me.GroupBox1)

@@ -56,5 +56,10 @@ Namespace WakoDateTimePicker
             If Not blnSetting Then Me.Value = MyBase.Value.Date
             MyBase.OnValueChanged(e)
         End Sub
+
+        ' Opening the calendar on a blank box fills it with the calendar's date; another pick changes it.
+        Private Sub Picker_DropDown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.DropDown
+            If mValue Is Nothing Then Me.Value = MyBase.Value.Date
+        End Sub
     End Class
 End Namespace
