@@ -5,7 +5,6 @@
 
 Namespace System.Data.SqlServerCe
     Public Enum ResultSetOptions
-        None = 0
         Scrollable = 2
     End Enum
 
@@ -22,8 +21,6 @@ Namespace System.Data.SqlServerCe
     End Class
 
     Public Class SqlCeConnection
-        Implements IDisposable
-
         Friend ReadOnly Sqlite As SqliteConnection
 
         Public Sub New(ByVal connectionString As String)
@@ -36,10 +33,6 @@ Namespace System.Data.SqlServerCe
 
         Public Sub Close()
             Sqlite.Close()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Sqlite.Dispose()
         End Sub
     End Class
 
