@@ -52,7 +52,7 @@ Partial Public Class frmMain
         If strPath.Length > 0 Then
             ' The PDF name carries the issue date and time. The path stays empty when no save
             ' folder is set, and both the PDF step and the file-name column check for that.
-            strPDFFileName = strPath & "\" & "退院証明書-" & Date.Now.ToString("yyyyMMdd-hhmmss") & ".pdf"
+            strPDFFileName = strPath & "\" & "退院証明書-" & Date.Now.ToString("yyyyMMdd-HHmmss") & ".pdf"
 
         Else
             strPDFFileName = ""
@@ -189,7 +189,7 @@ Partial Public Class frmMain
             End If
             'その他
             If txtSonota.Text.Length > 0 Then
-                .Cell("P41").Str = txtSonota.Text
+                .Cell("G55").Str = txtSonota.Text
             End If
 
             .Page.Attr.Center = XlsReportCtrl.xlPageCenter.CenterHorizontal

@@ -52,8 +52,8 @@ Public Class frmSearch
             Return
         End If
 
-        ' hh is the 12-hour clock, so a save at 15:05:09 puts "030509" in the default name.
-        Dim strFileName As String = "退院証明データ-" & Date.Now.ToString("yyyyMMdd-hhmmss") & ".csv"
+        ' HH is the 24-hour clock, so a save at 15:05:09 puts "150509" in the default name.
+        Dim strFileName As String = "退院証明データ-" & Date.Now.ToString("yyyyMMdd-HHmmss") & ".csv"
         strFileName = Get_FileName(strFileName, Get_AppPath2(), "CSVファイル(*.csv)|*.csv|すべてのファイル(*.*)|*.*", "保存ファイル名")
 
         ' An empty name from the save dialog means nothing is written.
@@ -158,6 +158,7 @@ Public Class frmSearch
         ' When intDBType is 1, the search runs against PostgreSQL through Set_Data2. Otherwise it
         ' runs against the local compact database through Set_Data. Each connection is opened just
         ' for this query and closed after the grid is filled.
+        cmdSearch.Enabled = False
         If intDBType = 1 Then
             intRtn = DB_Open_SQL()
             intRtn = Set_Data2(strSQL & strWhere)
@@ -167,6 +168,7 @@ Public Class frmSearch
             intRtn = Set_Data(strSQL & strWhere)
             intRtn = DB_Close_Compact()
         End If
+        cmdSearch.Enabled = True
 
 
     End Sub
@@ -203,8 +205,8 @@ Public Class frmSearch
 
     ''' <summary>
     ''' This fills the grid from SqlCeResultSet after running strWSQL on the compact database. It
-    ''' returns 0 on success. On an exception it shows the message and leaves the grid with whatever
-    ''' rows were already added.
+    ''' returns 0 on success. On an exception it shows the message, leaves the grid with whatever
+    ''' rows were already added and returns -1.
     ''' </summary>
     Private Function Set_Data(strWSQL As String) As Integer
 
@@ -361,6 +363,7 @@ Public Class frmSearch
 
         End Try
         Cursor.Current = System.Windows.Forms.Cursors.Default
+        Return -1
 
     End Function
 
@@ -513,6 +516,7 @@ Public Class frmSearch
 
         End Try
         Cursor.Current = System.Windows.Forms.Cursors.Default
+        Return -1
 
     End Function
 

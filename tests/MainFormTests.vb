@@ -89,6 +89,11 @@ Public Class MainFormTests
         Equal("||", String.Join("|", {Main_Form.cmbNyuin3.Text, Main_Form.txtNisu3.Text, Main_Form.txtSDay3.Text}))
         Equal("0", Main_Form.txtSantei.Text)
         Equal(#12/5/2026#, Main_Form.txtGenzaiDay.Value)
+
+        ' a stay whose summary ends with a single row on a new ward
+        Main_Form.dgvData3.Rows.RemoveAt(3)
+        Main_Form.cmdSelectNyuin.PerformClick()
+        Equal("地域包括ケア病棟入院料１|15|2026/11/16|2026/11/30", String.Join("|", {Main_Form.cmbNyuin2.Text, Main_Form.txtNisu2.Text, Main_Form.txtSDay2.Text, Main_Form.txtEDay2.Text}))
     End Sub
 
     Public Shared Sub Select_Diagnosis_Appends_Names()

@@ -55,16 +55,19 @@ Public Class PrintTests
         Clear_Recorded(0)
         If Directory.Exists(Path.Combine(Work, "save")) Then Directory.Delete(Path.Combine(Work, "save"), True)
         Load_Stay("12345", 1, "山田 一郎")
+        Main_Form.txtSonota.Text = "特記事項なし"
         Print(0, True)
 
         Dim frmView = Application.OpenForms.Cast(Of Form).Last(Function(f) f.Text = "退院証明書")
         Dim strLines = CType(frmView.Controls(0), TextBox).Lines
         frmView.Close()
-        ' patient, male circle, Showa circle and birth date parts, age, slots 1 and 2, diagnosis, outcome
+        ' patient, male circle, Showa circle and birth date parts, age, slots 1 and 2, diagnosis, outcome,
+        ' the total period's day beside the remarks
         For Each strCell In {"AD1" & vbTab & "12345", "G10" & vbTab & "山田 太郎", "AB10" & vbTab & "○", "L13" & vbTab & "○",
                              "P13" & vbTab & "50", "S13" & vbTab & "4", "V13" & vbTab & "1", "V7" & vbTab & "山田 一郎",
                              "K18" & vbTab & "8", "N18" & vbTab & "10", "Q18" & vbTab & "25", "K24" & vbTab & "一般病棟入院基本料（急性期一般入院料１）",
-                             "H25" & vbTab & "22", "AA28" & vbTab & "12", "AD28" & vbTab & "5", "G45" & vbTab & "肺炎", "C51" & vbTab & "○"}
+                             "H25" & vbTab & "22", "AA28" & vbTab & "12", "AD28" & vbTab & "5", "G45" & vbTab & "肺炎", "C51" & vbTab & "○",
+                             "P41" & vbTab & "5", "G55" & vbTab & "特記事項なし"}
             Check(strLines.Contains(strCell), "preview lacks " & strCell)
         Next
         Check(strLines.Any(Function(l) l.StartsWith("AD2" & vbTab & "令和")), "preview lacks the issue date")
