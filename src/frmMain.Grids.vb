@@ -4,18 +4,16 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
     Private Function Set_Data3(ByVal strWSQL As String, ByVal strWDay1 As String, ByVal strWDay2 As String) As Integer
-        Dim intWRows, intWRowsMax As Integer
-        Dim strWFieldName, strWZaiten As String
+        Dim intWRows As Integer
+        Dim strWFieldName As String
         Dim ssnum, sknum, stnum, edate, sdate, id As Integer
         Dim strWKeishinYM, strWKeishinYM2 As String
 
         intWRows = 0
-        intWRowsMax = 0
         id = 0
         ssnum = 0
 
         strWFieldName = ""
-        strWZaiten = ""
 
         strWKeishinYM2 = ""
         strWKeishinYM = ""
@@ -57,7 +55,6 @@ Partial Public Class frmMain
             If NpgsqlDataRdr IsNot Nothing AndAlso NpgsqlDataRdr.HasRows = True Then
                 'datagrdview 入院科歴情報のセット
                 intWRows = -1
-                intWRowsMax = 0
 
                 With dgvData3
                     ' The grid stays hidden while rows are filled. The Catch block makes it
@@ -126,7 +123,6 @@ Partial Public Class frmMain
                         .Rows(intWRows).Cells(4).Value = sknum.ToString
                         .Rows(intWRows).Cells(5).Value = stnum.ToString
 
-                        intWRowsMax = intWRowsMax + 1 '件数
                         ' Keeps the form responsive while many rows are read.
                         Application.DoEvents()
 

@@ -12,7 +12,6 @@ Imports ORCA_TaiinDoc.basADOdotNet
 Imports ORCA_TaiinDoc.basNpgsql
 Imports ORCA_TaiinDoc.basORCA
 Imports ORCA_TaiinDoc.basACTDB
-Imports ORCA_TaiinDoc.basExcelPrint_VBReport
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
@@ -20,14 +19,11 @@ Partial Public Class frmMain
 #Region "印刷"
     Private Function Print_Sheet() As Integer
         Dim bRet As Boolean
-        Dim i, iRet, intD, intExcelCode, intRec(), iErr As Integer
-        Dim strInsert, strField, strValue, strDataField, strMessage, strCalcNisu, strFileFld() As String
-        Dim strWhere, strSql, strBirth, strPath, strFileName, strPDFFileName, strAppPath, strAge As String
-        Dim strFKey, strFDate As String
+        Dim iRet, intExcelCode As Integer
+        Dim strInsert, strField, strValue, strDataField As String
+        Dim strBirth, strPath, strPDFFileName, strAge As String
         Dim MyFile As String
-        Dim MyPrinter As String
         Dim s As FileStream
-        Dim dt As Date
 
         strValue = ""
         strField = ""
@@ -43,9 +39,7 @@ Partial Public Class frmMain
             ' code itself, each padded to nine digits. For code 12345, Fix(12345/1000)*1000 =
             ' 12000 and Fix(12345/100)*100 = 12300, giving Sdata\000012000\000012300\000012345.
             strPath = strSaveForderName & "\Sdata\" & Format(Fix(intExcelCode / 1000) * 1000, "000000000") & "\" & Format((Fix(intExcelCode / 100) * 100), "000000000") & "\" & Format(intExcelCode, "000000000")
-            intD = 1
         Else
-            intD = 0
             strPath = ""
         End If
 
@@ -344,19 +338,12 @@ Partial Public Class frmMain
     ''' is returned, or 0 if it was never set.
     ''' </summary>
     Private Function Set_Data(ByVal strWSQL As String) As Integer
-        Dim spos, epos As Integer
-        Dim intRet, i, j, intTmp, intLineCount As Integer
-        Dim strInsTani As String
-        Dim strTmp, strRet, strName(,), strData(,) As String
-        Dim intPoint, intRow, intRowCount, IntPercent As Integer
+        Dim intRet, i As Integer
+        Dim intPoint As Integer
         Dim intDay As Integer
-        Dim strFKey, strFDate, strNyuubi, strTaiinYMD As String
-        Dim strByomei, strSieki As String
-        Dim strFuku As String
+        Dim strNyuubi, strTaiinYMD As String
         Dim strBTU, strWork As String
 
-        intRow = 0
-        intRowCount = 0
         strBTU = ""
         strWork = ""
         strNyuubi = ""
@@ -385,7 +372,6 @@ Partial Public Class frmMain
                     ' intPoint is the index of the row just added, so it starts at -1 and becomes
                     ' 0 on the first record.
                     intPoint = -1
-                    intRow = 0
                     With dgvData
                         .Visible = False
                         Do While NpgsqlDataRdr.Read()
@@ -423,7 +409,6 @@ Partial Public Class frmMain
                                 .Rows(intPoint).Cells(6).Value = strWork
                             End If
 
-                            intRow = intRow + 1
                             ' DoEvents runs once per record so the form keeps responding while
                             ' long lists load.
                             Application.DoEvents()
@@ -452,20 +437,10 @@ Partial Public Class frmMain
     ''' and return rules as Set_Data.
     ''' </summary>
     Private Function Set_Data2(ByVal strWSQL As String) As Integer
-        Dim spos, epos As Integer
-        Dim intRet, i, j, intTmp, intLineCount As Integer
-        Dim strInsTani As String
-        Dim strTmp, strRet, strName(,), strData(,) As String
-        Dim intPoint, intRow, intRowCount, IntPercent As Integer
-        Dim intDay As Integer
-        Dim strFKey, strFDate As String
-        Dim strByomei, strSieki As String
-        Dim strFuku As String
+        Dim intRet, i As Integer
+        Dim intPoint As Integer
         Dim strWork As String
 
-        intRow = 0
-        intRowCount = 0
-        strByomei = ""
         strWork = ""
         Try
             With dgvData2
@@ -487,7 +462,6 @@ Partial Public Class frmMain
                 If NpgsqlDataRdr.HasRows = True Then
 
                     intPoint = -1
-                    intRow = 0
                     With dgvData2
                         .Visible = False
                         Do While NpgsqlDataRdr.Read()
@@ -525,7 +499,6 @@ Partial Public Class frmMain
                                 .Rows(intPoint).Cells(5).Value = Convert_ORCADate_Wareki2(strWork)
                             End If
 
-                            intRow = intRow + 1
                             Application.DoEvents()
                         Loop
                         .Visible = True

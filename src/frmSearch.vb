@@ -213,13 +213,9 @@ Public Class frmSearch
         Dim intRtn As Integer
 
         Dim intRow As Integer = 0
-        Dim intCount As Integer = 0
-        Dim i, intCnt As Integer
+        Dim i As Integer
 
         Dim wstrDate As String = ""
-
-        Dim wstrRecipe As String = ""
-        Dim wstrUpdDate As String = ""
 
         Try
             With dgvData
@@ -241,7 +237,6 @@ Public Class frmSearch
                 ' intRow starts at -1 and is increased before each Rows.Add. The grid was emptied
                 ' above, so intRow always equals the index of the row just added.
                 intRow = -1
-                intCnt = 0
                 With dgvData
                     ' The grid stays hidden while rows are added and is shown again after the loop
                     ' or in the Catch.
@@ -343,7 +338,6 @@ Public Class frmSearch
                         End If
 
 
-                        intCnt = intCnt + 1
                         ' DoEvents lets the window repaint and respond between rows during a long
                         ' fill.
                         System.Windows.Forms.Application.DoEvents()
@@ -376,13 +370,9 @@ Public Class frmSearch
         Dim intRtn As Integer
 
         Dim intRow As Integer = 0
-        Dim intCount As Integer = 0
-        Dim i, intCnt As Integer
+        Dim i As Integer
 
         Dim wstrDate As String = ""
-
-        Dim wstrRecipe As String = ""
-        Dim wstrUpdDate As String = ""
 
         Try
             With dgvData
@@ -401,7 +391,6 @@ Public Class frmSearch
             If Not sqlDataRdr Is Nothing AndAlso sqlDataRdr.HasRows Then
                 ' The grid was emptied first, so intRow tracks the index of each newly added row.
                 intRow = -1
-                intCnt = 0
                 With dgvData
                     .Visible = False
                     Do While sqlDataRdr.Read
@@ -498,7 +487,6 @@ Public Class frmSearch
                         End If
 
 
-                        intCnt = intCnt + 1
                         System.Windows.Forms.Application.DoEvents()
 
                     Loop
