@@ -521,7 +521,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' 患者番号で患者情報を表示し、strNowPatientID にORCAの患者IDを入れる。1:患者未登録
     ''' </summary>
-    Private Function Print_Patiend_Data(ByVal strCode As String) As Integer
+    Private Function Print_Patient_Data(ByVal strCode As String) As Integer
         Execute_QueryNpgSQL("SELECT tbl_ptnum.ptid, ptnum, name, kananame, birthday, sex, home_adrs, home_tel1 FROM tbl_ptnum INNER JOIN tbl_ptinf ON tbl_ptnum.ptid = tbl_ptinf.ptid WHERE ptnum = @p0", 1, strCode)
         If NpgsqlDataRdr Is Nothing OrElse Not NpgsqlDataRdr.Read() Then
             Return 1

@@ -25,7 +25,7 @@ Partial Class frmOption
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.txtUserTel = New WakoTextBoxEx.WakoTextBoxEx()
         Me.Label3 = New System.Windows.Forms.Label()
-        Me.txtUSerName = New WakoTextBoxEx.WakoTextBoxEx()
+        Me.txtUserName = New WakoTextBoxEx.WakoTextBoxEx()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.txtUserAdd = New WakoTextBoxEx.WakoTextBoxEx()
         Me.Label1 = New System.Windows.Forms.Label()
@@ -46,7 +46,7 @@ Partial Class frmOption
         '
         Me.GroupBox1.Controls.Add(Me.txtUserTel)
         Me.GroupBox1.Controls.Add(Me.Label3)
-        Me.GroupBox1.Controls.Add(Me.txtUSerName)
+        Me.GroupBox1.Controls.Add(Me.txtUserName)
         Me.GroupBox1.Controls.Add(Me.Label2)
         Me.GroupBox1.Controls.Add(Me.txtUserAdd)
         Me.GroupBox1.Controls.Add(Me.Label1)
@@ -80,16 +80,16 @@ Partial Class frmOption
         Me.Label3.Text = "電話"
         Me.Label3.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'txtUSerName
+        'txtUserName
         '
-        Me.txtUSerName.BackColor = System.Drawing.Color.White
-        Me.txtUSerName.ImeMode = System.Windows.Forms.ImeMode.[On]
-        Me.txtUSerName.Location = New System.Drawing.Point(85, 64)
-        Me.txtUSerName.Name = "txtUSerName"
-        Me.txtUSerName.OnBackColor = System.Drawing.Color.LemonChiffon
-        Me.txtUSerName.OutBackColor = System.Drawing.Color.White
-        Me.txtUSerName.Size = New System.Drawing.Size(408, 22)
-        Me.txtUSerName.TabIndex = 3
+        Me.txtUserName.BackColor = System.Drawing.Color.White
+        Me.txtUserName.ImeMode = System.Windows.Forms.ImeMode.[On]
+        Me.txtUserName.Location = New System.Drawing.Point(85, 64)
+        Me.txtUserName.Name = "txtUserName"
+        Me.txtUserName.OnBackColor = System.Drawing.Color.LemonChiffon
+        Me.txtUserName.OutBackColor = System.Drawing.Color.White
+        Me.txtUserName.Size = New System.Drawing.Size(408, 22)
+        Me.txtUserName.TabIndex = 3
         '
         'Label2
         '
@@ -227,7 +227,7 @@ Partial Class frmOption
     End Sub
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents txtUSerName As WakoTextBoxEx.WakoTextBoxEx
+    Friend WithEvents txtUserName As WakoTextBoxEx.WakoTextBoxEx
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents txtUserAdd As WakoTextBoxEx.WakoTextBoxEx
     Friend WithEvents txtUserTel As WakoTextBoxEx.WakoTextBoxEx

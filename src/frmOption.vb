@@ -38,7 +38,7 @@ Public Class frmOption
     Private Sub cmdSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdSave.Click
         Dim iRet As Integer
 
-        strUserName = txtUSerName.Text
+        strUserName = txtUserName.Text
         strUserAdd = txtUserAdd.Text
         strUserTel = txtUserTel.Text
         strSaveForderName = txtForderName.Text
@@ -53,7 +53,7 @@ Public Class frmOption
         Dim sPrinter As String
 
         Me.Icon = frmMain.Icon
-        txtUSerName.Text = strUserName
+        txtUserName.Text = strUserName
         txtUserAdd.Text = strUserAdd
         txtUserTel.Text = strUserTel
         txtForderName.Text = strSaveForderName

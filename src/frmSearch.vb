@@ -21,10 +21,9 @@ Public Class frmSearch
         End If
 
         Dim intWRow As Integer
-        Dim cnt As System.Drawing.Point = dgvData.CurrentCellAddress
         ' CurrentCellAddress.Y is the row index of the current cell. With full-row selection this
         ' is the selected row.
-        intWRow = cnt.Y
+        intWRow = dgvData.CurrentCellAddress.Y
 
         '退院証明
         Dim strFileName As String = Convert.ToString(dgvData.Rows(intWRow).Cells(31).Value)
@@ -59,9 +58,9 @@ Public Class frmSearch
         ' An empty name from the save dialog means nothing is written.
         If strFileName.Length > 0 Then
 
-            Dim lngRtn As Integer = DGV2CSV(dgvData, strFileName)
+            Dim intRtn As Integer = DGV2CSV(dgvData, strFileName)
             ' DGV2CSV reports success with 0, and any other value is treated as a failure.
-            If lngRtn = 0 Then
+            If intRtn = 0 Then
                 MessageBox.Show(strFileName & "に保存しました。", "保存完了", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
                 MessageBox.Show("保存できません。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

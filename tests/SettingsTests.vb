@@ -22,14 +22,14 @@ Public Class SettingsTests
     Public Shared Sub Options_Save_Round_Trips_And_Cancel_Leaves_File()
         With_Settings(Sub(bytOrg)
                           Open_Dialog(Of frmOption)(Main_Form.mnuToolOption, Sub(f)
-                                                                   CType(f, frmOption).txtUSerName.Text = "取消病院"
+                                                                   CType(f, frmOption).txtUserName.Text = "取消病院"
                                                                    CType(f, frmOption).cmdCancel.PerformClick()
                                                                End Sub)
                           Check(bytOrg.SequenceEqual(File.ReadAllBytes(strIni)), "cancel changed the file")
 
                           Open_Dialog(Of frmOption)(Main_Form.mnuToolOption, Sub(f)
                                                                    Dim frm = CType(f, frmOption)
-                                                                   frm.txtUSerName.Text = "テスト病院"
+                                                                   frm.txtUserName.Text = "テスト病院"
                                                                    frm.txtUserTel.Text = "03-0000-0000"
                                                                    frm.txtForderName.Text = Work
                                                                    frm.cmdSave.PerformClick()
@@ -40,7 +40,7 @@ Public Class SettingsTests
 
                           Dim strShown As String = Nothing
                           Open_Dialog(Of frmOption)(Main_Form.mnuToolOption, Sub(f)
-                                                                   strShown = CType(f, frmOption).txtUSerName.Text
+                                                                   strShown = CType(f, frmOption).txtUserName.Text
                                                                    CType(f, frmOption).cmdCancel.PerformClick()
                                                                End Sub)
                           Equal("テスト病院", strShown)
