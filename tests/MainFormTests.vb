@@ -1,4 +1,4 @@
-''' <summary>Jobs 1-7: start, patient lookup, stays, diagnoses and day counts on the main window.</summary>
+''' <summary>Start, patient lookup, stays, diagnoses and day counts on the main window.</summary>
 Public Class MainFormTests
 
     Public Shared Sub Start_Shows_Grids_Doctors_And_Today()
@@ -125,7 +125,7 @@ Public Class MainFormTests
 
 End Class
 
-''' <summary>Job 17, run last: the menu's 終了 closes the program.</summary>
+''' <summary>Run last: the menu's 終了 closes the program.</summary>
 Public Class ExitTests
 
     Public Shared Sub Exit_Menu_Closes_Main_Window()

@@ -1,4 +1,4 @@
-''' <summary>Job 8: preview, print with the PDF copy, and the row recorded on the chosen database.</summary>
+''' <summary>Preview, print with the PDF copy, and the row recorded on the chosen database.</summary>
 Public Class PrintTests
 
     ''' <summary>Loads patient 12345's finished stay with 肺炎, 治癒 and a doctor, as a clerk does.</summary>

@@ -1,4 +1,4 @@
-''' <summary>Jobs 10-12: searching the recorded certificates, showing a report and the CSV export.</summary>
+''' <summary>Searching the recorded certificates, showing a report and the CSV export.</summary>
 Public Class SearchTests
 
     Private Shared blnReady As Boolean

@@ -1,4 +1,4 @@
-''' <summary>Jobs 9 and 13-16: the settings dialogs (saved, read again as after a restart, cancel), manual and version.</summary>
+''' <summary>The settings dialogs (saved, read again as after a restart, cancel), manual and version.</summary>
 Public Class SettingsTests
 
     Private Shared ReadOnly strIni As String = Path.Combine(Get_AppPath2(), "ORCATaiinDoc.ini")
