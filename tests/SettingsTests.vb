@@ -22,17 +22,16 @@ Public Class SettingsTests
     Public Shared Sub Options_Save_Round_Trips_And_Cancel_Leaves_File()
         With_Settings(Sub(bytOrg)
                           Open_Dialog(Of frmOption)(Main_Form.mnuToolOption, Sub(f)
-                                                                   CType(f, frmOption).txtUserName.Text = "取消病院"
-                                                                   CType(f, frmOption).cmdCancel.PerformClick()
+                                                                   f.txtUserName.Text = "取消病院"
+                                                                   f.cmdCancel.PerformClick()
                                                                End Sub)
                           Check(bytOrg.SequenceEqual(File.ReadAllBytes(strIni)), "cancel changed the file")
 
                           Open_Dialog(Of frmOption)(Main_Form.mnuToolOption, Sub(f)
-                                                                   Dim frm = CType(f, frmOption)
-                                                                   frm.txtUserName.Text = "テスト病院"
-                                                                   frm.txtUserTel.Text = "03-0000-0000"
-                                                                   frm.txtForderName.Text = Work
-                                                                   frm.cmdSave.PerformClick()
+                                                                   f.txtUserName.Text = "テスト病院"
+                                                                   f.txtUserTel.Text = "03-0000-0000"
+                                                                   f.txtForderName.Text = Work
+                                                                   f.cmdSave.PerformClick()
                                                                End Sub)
                           strUserName = ""
                           Get_Sys()
@@ -40,8 +39,8 @@ Public Class SettingsTests
 
                           Dim strShown As String = Nothing
                           Open_Dialog(Of frmOption)(Main_Form.mnuToolOption, Sub(f)
-                                                                   strShown = CType(f, frmOption).txtUserName.Text
-                                                                   CType(f, frmOption).cmdCancel.PerformClick()
+                                                                   strShown = f.txtUserName.Text
+                                                                   f.cmdCancel.PerformClick()
                                                                End Sub)
                           Equal("テスト病院", strShown)
                       End Sub)
@@ -50,8 +49,8 @@ Public Class SettingsTests
     Public Shared Sub ORCA_Settings_Are_Saved_And_Used_By_Next_Query()
         With_Settings(Sub(bytOrg)
                           Open_Dialog(Of frmORCA)(Main_Form.mnuToolORCA, Sub(f)
-                                                                 CType(f, frmORCA).txtDBName.Text = "nodb"
-                                                                 CType(f, frmORCA).cmdSave.PerformClick()
+                                                                 f.txtDBName.Text = "nodb"
+                                                                 f.cmdSave.PerformClick()
                                                              End Sub)
                           Check(File.ReadAllLines(strIni).Contains("ORCADBName=nodb"), "not saved")
                           Search_Patient("12345")
@@ -65,15 +64,15 @@ Public Class SettingsTests
     Public Shared Sub DB_Settings_Choose_Server_And_Cancel_Leaves_File()
         With_Settings(Sub(bytOrg)
                           Open_Dialog(Of frmDB)(Main_Form.mnuToolDB, Sub(f)
-                                                               CType(f, frmDB).optServer.Checked = True
-                                                               CType(f, frmDB).cmdCancel.PerformClick()
+                                                               f.optServer.Checked = True
+                                                               f.cmdCancel.PerformClick()
                                                            End Sub)
                           Check(bytOrg.SequenceEqual(File.ReadAllBytes(strIni)), "cancel changed the file")
 
                           Open_Dialog(Of frmDB)(Main_Form.mnuToolDB, Sub(f)
-                                                               CType(f, frmDB).optServer.Checked = True
-                                                               CType(f, frmDB).txtDBName.Text = "taiindoc2"
-                                                               CType(f, frmDB).cmdSave.PerformClick()
+                                                               f.optServer.Checked = True
+                                                               f.txtDBName.Text = "taiindoc2"
+                                                               f.cmdSave.PerformClick()
                                                            End Sub)
                           intDBType = 0
                           Get_Sys()
@@ -81,8 +80,8 @@ Public Class SettingsTests
 
                           Dim blnServer As Boolean
                           Open_Dialog(Of frmDB)(Main_Form.mnuToolDB, Sub(f)
-                                                               blnServer = CType(f, frmDB).optServer.Checked
-                                                               CType(f, frmDB).cmdCancel.PerformClick()
+                                                               blnServer = f.optServer.Checked
+                                                               f.cmdCancel.PerformClick()
                                                            End Sub)
                           Check(blnServer, "the saved choice is not shown")
                       End Sub)
